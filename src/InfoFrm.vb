@@ -1,0 +1,2 @@
+Public Class InfoFrm
+End Class
