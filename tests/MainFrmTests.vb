@@ -31,7 +31,7 @@ Public Class MainFrmTests
         Dim t As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each d As Form In Application.OpenForms
-                                   If d.Modal Then
+                                   If d.Modal AndAlso d.Visible Then
                                        t.Stop()
                                        act(d)
                                        Exit For
