@@ -7,16 +7,18 @@ Public Class MainFrm
         ' failure.
         LV.Items.Clear()
         ' XML 읽기 및 사전 준비
-        Dim xmlFile As New System.IO.StreamReader(src, System.Text.Encoding.UTF8)
-        Dim xmlIn As New Xml.XmlTextReader(xmlFile)
-        ' Without a resolver the reader does not fetch external DTDs or entities named in the
-        ' file.
-        xmlIn.XmlResolver = Nothing
+        Dim xmlFile As System.IO.StreamReader = Nothing
+        Dim xmlIn As Xml.XmlTextReader = Nothing
         Dim i As Integer
         Dim node As String = ""
         Dim nodeName As String
         Dim lvitem As ListViewItem
         Try
+            xmlFile = New System.IO.StreamReader(src, System.Text.Encoding.UTF8)
+            xmlIn = New Xml.XmlTextReader(xmlFile)
+            ' Without a resolver the reader does not fetch external DTDs or entities named in the
+            ' file.
+            xmlIn.XmlResolver = Nothing
             ' Fallback root name, kept when neither known root element appears; XML_SAVE writes
             ' whatever this menu text holds as the root element.
             DocToolStripMenuItem.Text = "UnknownStartElement"
@@ -33,10 +35,9 @@ Public Class MainFrm
                     Case "xml"
                         ' do nothing
                     Case Else
-                        ' A node named like the one read just before it adds no row, so a closing
-                        ' tag read right after its own opening tag does not add a second row for
-                        ' the same element.
-                        If (node = nodeName) Then
+                        ' A closing tag read right after its own opening tag does not add a second
+                        ' row for the same element.
+                        If (node = nodeName AndAlso xmlIn.NodeType = Xml.XmlNodeType.EndElement) Then
                             ' do nothing
                         Else
                             lvitem = LV.Items.Add("")
@@ -58,13 +59,14 @@ Public Class MainFrm
         Finally
             ' Both reader and stream are closed even after a parse error, so the file is not left
             ' locked.
-            xmlIn.Close()
-            xmlFile.Close()
+            If xmlIn IsNot Nothing Then xmlIn.Close()
+            If xmlFile IsNot Nothing Then xmlFile.Close()
         End Try
     End Sub
     Private Sub XML_SAVE(ByVal src As String)
-        Dim xml As New System.Xml.XmlTextWriter(src, System.Text.Encoding.UTF8)
+        Dim xml As System.Xml.XmlTextWriter = Nothing
         Try
+            xml = New System.Xml.XmlTextWriter(src, System.Text.Encoding.UTF8)
             ' XML쓰기 및 준비
             xml.Formatting = System.Xml.Formatting.Indented ' 줄맞추기
             xml.Indentation = 4 ' 들여쓰기 네칸
@@ -85,7 +87,7 @@ Public Class MainFrm
         Catch ex As Exception
             MsgBox("XML_SAVE_ERROR :" & ex.Message)
         Finally
-            xml.Close()
+            If xml IsNot Nothing Then xml.Close()
         End Try
     End Sub
 

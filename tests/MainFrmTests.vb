@@ -102,6 +102,8 @@ Public Class MainFrmTests
         OnDialog(Sub(d) d.Close())
         Frm.OpenToolStripMenuItem.PerformClick()
         Assert.Equal(before, Rows())
+        Load("<DorrivikLang><A>x</A><A>y</A><B/><B></B></DorrivikLang>")
+        Assert.Equal("x=A;y=A;=B;=B", Rows())
     End Sub
 
     <Fact>
