@@ -102,7 +102,7 @@ Public Class MainFrm
             XML_LOAD(OpenFileDialog1.FileName)
         End If
     End Sub
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub MainFrm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' 언어 선택
         If System.Globalization.CultureInfo.CurrentUICulture.LCID = 1042 Then
             KoreanToolStripMenuItem_Click(Nothing, Nothing)
