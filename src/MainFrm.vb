@@ -10,7 +10,7 @@ Public Class MainFrm
         Dim xmlFile As System.IO.StreamReader = Nothing
         Dim xmlIn As Xml.XmlTextReader = Nothing
         Dim i As Integer
-        Dim node As String = ""
+        Dim lastNodeName As String = ""
         Dim nodeName As String
         Dim lvitem As ListViewItem
         Try
@@ -37,7 +37,7 @@ Public Class MainFrm
                     Case Else
                         ' A closing tag read right after its own opening tag does not add a second
                         ' row for the same element.
-                        If (node = nodeName AndAlso xmlIn.NodeType = Xml.XmlNodeType.EndElement) Then
+                        If (lastNodeName = nodeName AndAlso xmlIn.NodeType = Xml.XmlNodeType.EndElement) Then
                             ' do nothing
                         Else
                             lvitem = LV.Items.Add("")
@@ -52,7 +52,7 @@ Public Class MainFrm
                             lvitem.SubItems.Item(1).Text = nodeName
                         End If
                 End Select
-                node = nodeName
+                lastNodeName = nodeName
             End While
         Catch ex As Exception
             MsgBox("XML_LOAD_ERROR :" & ex.Message)
