@@ -2,7 +2,7 @@ Public Class MainFrm
     Public SelIndex As Integer = -1
     Public CMSTR As String = ""
 
-    Private Sub XML_LOAD(ByVal src As String)
+    Private Sub XML_LOAD(ByVal fileName As String)
         ' Rows from a file that fails partway stay in the list, and the error box reports the
         ' failure.
         LV.Items.Clear()
@@ -14,7 +14,7 @@ Public Class MainFrm
         Dim nodeName As String
         Dim lvitem As ListViewItem
         Try
-            xmlFile = New System.IO.StreamReader(src, System.Text.Encoding.UTF8)
+            xmlFile = New System.IO.StreamReader(fileName, System.Text.Encoding.UTF8)
             xmlIn = New Xml.XmlTextReader(xmlFile)
             ' Without a resolver the reader does not fetch external DTDs or entities named in the
             ' file.
@@ -63,10 +63,10 @@ Public Class MainFrm
             If xmlFile IsNot Nothing Then xmlFile.Close()
         End Try
     End Sub
-    Private Sub XML_SAVE(ByVal src As String)
+    Private Sub XML_SAVE(ByVal fileName As String)
         Dim xml As System.Xml.XmlTextWriter = Nothing
         Try
-            xml = New System.Xml.XmlTextWriter(src, System.Text.Encoding.UTF8)
+            xml = New System.Xml.XmlTextWriter(fileName, System.Text.Encoding.UTF8)
             ' XML쓰기 및 준비
             xml.Formatting = System.Xml.Formatting.Indented ' 줄맞추기
             xml.Indentation = 4 ' 들여쓰기 네칸
